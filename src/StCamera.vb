@@ -1763,18 +1763,24 @@ Public Class StCamera
         End Set
     End Property
     'ExposureEnd
-    Public ReadOnly Property ExposureEnd() As UInteger
+    Public Property ExposureEnd() As UInteger
         Get
             Return TriggerMode(&H100)
 
         End Get
+        Set(ByVal value As UInteger)
+            TriggerMode(&H100) = value
+        End Set
     End Property
     'CameraMemory storage strobe
-    Public ReadOnly Property CameraMemory() As UInteger
+    Public Property CameraMemory() As UInteger
         Get
             Return TriggerMode(&H30)
 
         End Get
+        Set(ByVal value As UInteger)
+            TriggerMode(&H30) = value
+        End Set
     End Property
     Public Property SensorShutterMode() As UInteger
         Get
@@ -1963,15 +1969,21 @@ Public Class StCamera
         Next
         Return False
     End Function
-    Public ReadOnly Property ExposureWaitHD() As UInteger
+    Public Property ExposureWaitHD() As UInteger
         Get
             Return TriggerMode(&H4000)
         End Get
+        Set(ByVal value As UInteger)
+            TriggerMode(&H4000) = value
+        End Set
     End Property
-    Public ReadOnly Property ExposureWaitReadOut() As UInteger
+    Public Property ExposureWaitReadOut() As UInteger
         Get
             Return TriggerMode(&H8000)
         End Get
+        Set(ByVal value As UInteger)
+            TriggerMode(&H8000) = value
+        End Set
     End Property
 
     'Auto trigger
@@ -2761,6 +2773,7 @@ Public Class StCamera
         If Not ret Then
             Return False
         End If
+        StTrg.GetMaxVBlankForFPS(m_hCamera, m_dwMaxVBlankForFPS)
         ret = ReadHDRSetting()
         If Not ret Then
             Return False

@@ -24,6 +24,19 @@ Public Class StComboBox
         Return value
     End Function
 
+    ''' <summary>
+    ''' Selects the item whose Value equals value; with none, nothing is selected.
+    ''' </summary>
+    Public Sub SetValue(Of t)(ByVal value As t) Implements IValue.SetValue
+        Me.SelectedIndex = -1
+        For index As Integer = 0 To Me.Items.Count - 1
+            If value.Equals(CType(Me.Items(index), CStComboBoxItem(Of t)).Value) Then
+                Me.SelectedIndex = index
+                Exit For
+            End If
+        Next
+    End Sub
+
 
     Public Sub InitList(Of t)(ByVal aStItem() As CStComboBoxItem(Of t), ByVal value As t, Optional ByVal forceDisabled As Boolean = False) Implements ISelection.InitList
         ' A missing or empty list only disables the control; the old items stay in place.
