@@ -76,7 +76,7 @@ Public Module StTrg
             "AGCMaxGain=240 AGCMinGain=0 AEMaxExposure=499 AEMinExposure=1 AdjustmentMode=0 TriggerMode=0 " & _
             "SensorShutterMode=0 ExposureMode=1 MirrorMode=0 LEDStatus=1 ResetSwitch=-1 WBR=128 WBGr=128 WBGb=128 WBB=128 " & _
             "WBMode=0 HueSatMode=0 Hue=0 Saturation=100 ChromaStart=255 ChromaLevel=0 LowChromaStart=0 LowChromaLevel=0 " & _
-            "HDR0=0 HDR1=0 ShadingMode=0 ShadingTarget=128 SharpnessMode=0 SharpnessGain=100 SharpnessCoring=0 " & _
+            "HDR0=256 HDR1=1345461770 ShadingMode=0 ShadingTarget=128 SharpnessMode=0 SharpnessGain=100 SharpnessCoring=0 " & _
             "IODirection=0 IOPolarity=0 IOStatus=0 CameraGamma=0 DigitalClamp=0 AnalogBlackLevel=0").Split(" "c)
             Dim kv() As String = pair.Split("="c)
             d(kv(0)) = Long.Parse(kv(1))
