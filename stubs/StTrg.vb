@@ -50,14 +50,9 @@ Public Module StTrg
             If 0 = m_Cameras.Count Then
                 Dim count As Integer
                 If Not Integer.TryParse(Environment.GetEnvironmentVariable("STTRG_STUB_CAMERAS"), count) Then count = 1
-                Dim colorArray As UShort
-                If Not UShort.TryParse(Environment.GetEnvironmentVariable("STTRG_STUB_COLORARRAY"), colorArray) Then colorArray = 2
                 For i As Integer = 0 To count - 1
                     Dim cam As New StubCamera()
                     cam.Index = i
-                    cam.ColorArray = colorArray
-                    cam.Values = Defaults(cam)
-                    cam.Store = New Dictionary(Of String, Long)(cam.Values)
                     cam.UserName = "Camera " & (i + 1).ToString()
                     cam.UserNo = CUInt(i + 1)
                     m_Cameras.Add(cam)
@@ -134,6 +129,15 @@ Public Module StTrg
     Public Function Open() As IntPtr
         For Each cam As StubCamera In Cameras()
             If Not cam.IsOpen Then
+                ' The model is the one STTRG_STUB_COLORARRAY names when the camera is opened; a
+                ' new model starts from its defaults.
+                Dim colorArray As UShort
+                If Not UShort.TryParse(Environment.GetEnvironmentVariable("STTRG_STUB_COLORARRAY"), colorArray) Then colorArray = 2
+                If colorArray <> cam.ColorArray Then
+                    cam.ColorArray = colorArray
+                    cam.Values = Defaults(cam)
+                    cam.Store = New Dictionary(Of String, Long)(cam.Values)
+                End If
                 cam.IsOpen = True
                 Return New IntPtr(cam.Index + 1)
             End If

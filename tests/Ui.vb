@@ -36,6 +36,7 @@ Public Module Ui
                                    f.Close()
                                Next
                                Environment.SetEnvironmentVariable("STTRG_STUB_RCVERROR", Nothing)
+                               Environment.SetEnvironmentVariable("STTRG_STUB_COLORARRAY", Nothing)
                                done.Set()
                            End Try
                        End Sub)
@@ -103,6 +104,8 @@ Public Module Ui
                                     End Sub)
         Dim form As New FormDisplay()
         form.Show()
+        ' Each test starts from the camera's defaults, whatever the one before it changed.
+        CameraOf(form).CameraSetting(&H8000US)
         Return form
     End Function
 
