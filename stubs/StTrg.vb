@@ -352,12 +352,16 @@ Public Module StTrg
                 If 0 <> (hardwareMirror And &H10) Then sx = offsetX + (CInt(width) - 1 - x) * stepX
                 ' A moving colour ramp with a dark grid every 80 sensor pixels.
                 Dim r As Integer = ((sx + CInt(frameNo Mod 160UI) * 4) Mod SENSOR_WIDTH) * 255 \ SENSOR_WIDTH
-                Dim scene() As Integer = {r, sy * 255 \ SENSOR_HEIGHT, sy * 255 \ SENSOR_HEIGHT, 255 - r}
+                Dim g As Integer = sy * 255 \ SENSOR_HEIGHT
                 Dim v As Integer
                 If 1 = cam.ColorArray Then
-                    v = (scene(0) + scene(1) + scene(3)) \ 3
+                    v = (g + 255) \ 3
                 Else
-                    v = scene(Channel(cam.ColorArray, x, y))
+                    Select Case Channel(cam.ColorArray, x, y)
+                        Case 0 : v = r
+                        Case 3 : v = 255 - r
+                        Case Else : v = g
+                    End Select
                 End If
                 If 0 = (sx Mod 80) OrElse 0 = (sy Mod 80) Then v \= 4
                 v = CInt(Math.Min(maxLevel, v * level))
@@ -1135,7 +1139,7 @@ Public Module StTrg
     Public Function RawColorGamma(ByVal hCamera As IntPtr, ByVal dwWidth As UInteger, ByVal dwHeight As UInteger, ByVal wColorArray As UShort, ByVal pvRaw As IntPtr) As Integer
         Dim cam As StubCamera = GetCamera(hCamera)
         If IsNothing(cam) Then Return 0
-        If 1 = wColorArray Then Return 1
+        If 1 = wColorArray OrElse 0 = Value(cam, "GammaMode_1") + Value(cam, "GammaMode_2") + Value(cam, "GammaMode_3") + Value(cam, "GammaMode_4") Then Return 1
         Dim tables()() As Byte = {GammaTable(cam, 1), GammaTable(cam, 2), GammaTable(cam, 3), GammaTable(cam, 4)}
         Dim w As Integer = CInt(dwWidth)
         Dim raw() As Byte = ReadBytes(pvRaw, CInt(dwWidth * dwHeight))
@@ -1225,6 +1229,10 @@ Public Module StTrg
         Dim dst(rowPitch * h - 1) As Byte
         Dim rgb(3) As Integer
         Dim counts(3) As Integer
+        Dim pattern(3) As Integer
+        For i As Integer = 0 To 3
+            pattern(i) = Channel(wColorArray, i And 1, i >> 1)
+        Next
         For y As Integer = 0 To h - 1
             For x As Integer = 0 To w - 1
                 Dim v As Integer = raw(y * w + x)
@@ -1236,15 +1244,15 @@ Public Module StTrg
                 Array.Clear(rgb, 0, 4)
                 Array.Clear(counts, 0, 4)
                 If 1 = byteMethod Then
-                    rgb(Channel(wColorArray, x, y)) = v
-                    counts(Channel(wColorArray, x, y)) = 1
+                    rgb(pattern(((y And 1) << 1) Or (x And 1))) = v
+                    counts(pattern(((y And 1) << 1) Or (x And 1))) = 1
                 Else
                     Dim x0 As Integer = If(2 = byteMethod, x And Not 1, x - 1)
                     Dim y0 As Integer = If(2 = byteMethod, y And Not 1, y - 1)
                     Dim size As Integer = If(2 = byteMethod, 2, 3)
                     For yy As Integer = Math.Max(0, y0) To Math.Min(h - 1, y0 + size - 1)
                         For xx As Integer = Math.Max(0, x0) To Math.Min(w - 1, x0 + size - 1)
-                            Dim c As Integer = Channel(wColorArray, xx, yy)
+                            Dim c As Integer = pattern(((yy And 1) << 1) Or (xx And 1))
                             rgb(c) += raw(yy * w + xx)
                             counts(c) += 1
                         Next
