@@ -2712,11 +2712,9 @@ Public Class StCamera
             ' The SDK writes its part of the file first, and SettingFilePlus then adds its own
             ' section to the same file.
             ret = (0 <> StTrg.WriteSettingFile(m_hCamera, fileName))
-            If Not ret Then
-                Return False
+            If ret Then
+                ret = SettingFilePlus(fileName, False)
             End If
-
-            ret = SettingFilePlus(fileName, False)
             StartTransfer()
         End If
         Return ret
@@ -2733,8 +2731,8 @@ Public Class StCamera
             If ret Then
                 ret = SettingFilePlus(fileName, True)
                 ReadCurrentSetting()
-                StartTransfer()
             End If
+            StartTransfer()
             ' Raised whether or not the read succeeded.
             RaiseEvent SettingUpdated(Me, New EventArgs())
         End If
@@ -2748,9 +2746,8 @@ Public Class StCamera
             ret = (0 <> StTrg.CameraSetting(m_hCamera, wMode))
             If ret Then
                 ReadCurrentSetting()
-
-                StartTransfer()
             End If
+            StartTransfer()
             ' Raised whether or not CameraSetting succeeded.
             RaiseEvent SettingUpdated(Me, New EventArgs())
         End If

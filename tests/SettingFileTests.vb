@@ -65,6 +65,8 @@ Public Class SettingFileTests
                    Assert.Equal(120UI, camera.ExposureClock)
                    Assert.False(camera.ReadSettingFile(TempFile("sttrg-missing.cfg")))
                    Assert.Equal(50US, camera.Gain)
+                   Dim count As Long = Ui.ReceiveCount(form)
+                   Assert.True(Ui.WaitFor(Function() Ui.ReceiveCount(form) > count + 3))
                End Sub)
     End Sub
 
