@@ -399,17 +399,18 @@ Public Module StTrg
         Dim cam As StubCamera = GetCamera(hCamera)
         Dim supported As Integer = 0
         IsTriggerSelectorSupported(hCamera, dwTriggerSelector, supported)
-        If 0 = supported OrElse 0 = Value(cam, "TriggerMode2_" & dwTriggerSelector) OrElse 1 <> Value(cam, "TriggerSource_" & dwTriggerSelector) Then
-            Return 0
+        If 0 = supported Then Return 0
+        Dim triggerControlled As Boolean = (3 = Value(cam, "ExposureMode") AndAlso (2UI = dwTriggerSelector OrElse 3UI = dwTriggerSelector))
+        ' Trigger controlled: ExposureStart opens the exposure, and each ExposureEnd then ends it
+        ' with a frame while the next exposure begins.
+        If triggerControlled AndAlso 3UI = dwTriggerSelector AndAlso cam.ExposureOpen Then
+            Interlocked.Increment(cam.Pending)
+            Return 1
         End If
-        If 3 = Value(cam, "ExposureMode") AndAlso (2UI = dwTriggerSelector OrElse 3UI = dwTriggerSelector) Then
-            ' Trigger controlled: ExposureStart opens the exposure, each ExposureEnd closes it
-            ' with a frame and the next exposure begins.
-            If 2UI = dwTriggerSelector Then
-                cam.ExposureOpen = True
-                Return 1
-            End If
-            If Not cam.ExposureOpen Then Return 0
+        If 0 = Value(cam, "TriggerMode2_" & dwTriggerSelector) OrElse 1 <> Value(cam, "TriggerSource_" & dwTriggerSelector) Then Return 0
+        If triggerControlled Then
+            cam.ExposureOpen = (2UI = dwTriggerSelector)
+            Return If(cam.ExposureOpen, 1, 0)
         End If
         Interlocked.Increment(cam.Pending)
         Return 1

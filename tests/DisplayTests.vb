@@ -151,28 +151,26 @@ Public Class DisplayTests
     Public Sub AutoTrigger_OneTriggerStartsFramesUntilTurnedOff()
         Ui.Run(Sub()
                    Dim form As FormDisplay = Ui.OpenDisplay()
-                   Dim camera As StCamera = Ui.CameraOf(form)
-                   camera.ExposureMode = 3
-                   For Each selector As UInteger In New UInteger() {2, 3}
-                       camera.TriggerSelector = selector
-                       camera.TriggerMode = 1
-                   Next
-                   camera.AutoTriggerDueTime = 100
-                   camera.IsAutoTriggerMode = True
+                   Dim setting As FormSetting = Ui.OpenSetting(form)
+                   setting.tabCtrl.SelectedTab = setting.TabPageTriggerMode
+                   Dim page As TabPage = setting.TabPageTriggerMode
+                   Ui.UserSets(Ui.FieldControl(Of StComboBox)(page, Fields.ExposureMode), 3UI)
+                   Ui.UserSets(Ui.FieldControl(Of StComboBox)(page, Fields.TriggerSelector), 2UI)
+                   Ui.UserSets(Ui.FieldControl(Of StComboBox)(page, Fields.TriggerMode), 1UI)
+                   Dim auto As StCheckBox = Ui.FieldControl(Of StCheckBox)(page, Fields.IsAutoTrigger)
+                   Assert.True(auto.Enabled)
+                   Ui.UserSets(auto, True)
+                   Ui.UserSets(Ui.FieldControl(Of StNumericUpDown)(page, Fields.AutoTriggerTime), 500)
+                   Assert.Equal("500ms", Ui.FieldControl(Of StReadOnlyTextBox)(page, Fields.AutoTriggerTime).Text)
                    Ui.Pump(300)
                    Dim count As Long = Ui.ReceiveCount(form)
                    form.ToolStripButtonTrigger_ExposureStart.PerformClick()
-                   Assert.True(Ui.WaitFor(Function() Ui.ReceiveCount(form) >= count + 4))
-                   camera.IsAutoTriggerMode = False
-                   Ui.Pump(400)
+                   Assert.True(Ui.WaitFor(Function() Ui.ReceiveCount(form) >= count + 3))
+                   Ui.UserSets(auto, False)
+                   Ui.Pump(700)
                    count = Ui.ReceiveCount(form)
-                   Ui.Pump(500)
+                   Ui.Pump(1000)
                    Assert.Equal(count, Ui.ReceiveCount(form))
-                   For Each selector As UInteger In New UInteger() {2, 3}
-                       camera.TriggerSelector = selector
-                       camera.TriggerMode = 0
-                   Next
-                   camera.ExposureMode = 1
                End Sub)
     End Sub
 
