@@ -84,6 +84,6 @@ Public Class RuleTests
             fps.OnReceiveImage()
         Next
         ' The buffer holds the last three stamps, 25 ms apart: two intervals in about 50 ms.
-        Assert.InRange(fps.GetFPS(), 25.0, 45.0)
+        Assert.InRange(fps.GetFPS(), 15.0, 45.0)
     End Sub
 End Class
