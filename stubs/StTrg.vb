@@ -85,8 +85,10 @@ Public Module StTrg
             d("GammaMode_" & i) = 0
             d("GammaValue_" & i) = 100
         Next
-        For i As Integer = 0 To 6
+        For i As Integer = 0 To 3
             d("IOPinMode_" & i) = 0
+        Next
+        For i As Integer = 0 To 6
             d("TriggerTiming_" & i) = 0
             d("TimeOut_" & i) = 0
         Next
@@ -95,10 +97,11 @@ Public Module StTrg
 
     Private Function GetCamera(ByVal hCamera As IntPtr) As StubCamera
         Dim i As Long = hCamera.ToInt64() - 1
-        If i < 0 OrElse i >= Cameras().Count OrElse Not Cameras()(CInt(i)).IsOpen Then
+        Dim attached As List(Of StubCamera) = Cameras()
+        If i < 0 OrElse i >= attached.Count OrElse Not attached(CInt(i)).IsOpen Then
             Return Nothing
         End If
-        Return Cameras()(CInt(i))
+        Return attached(CInt(i))
     End Function
 
     Private Function Value(ByVal cam As StubCamera, ByVal key As String) As Long
@@ -107,11 +110,16 @@ Public Module StTrg
         End SyncLock
     End Function
 
-    ' Reads a stored setting into the caller's variable; 0 when the handle is not an open camera.
+    ' Reads a stored setting into the caller's variable; 0 when the handle is not an open camera
+    ' or the camera has no such setting (a selector, pin or index out of its range).
     Private Function Read(Of T)(ByVal hCamera As IntPtr, ByVal key As String, ByRef result As T) As Integer
         Dim cam As StubCamera = GetCamera(hCamera)
+        Dim stored As Long
         If IsNothing(cam) Then Return 0
-        result = CType(Convert.ChangeType(Value(cam, key), GetType(T)), T)
+        SyncLock cam
+            If Not cam.Values.TryGetValue(key, stored) Then Return 0
+        End SyncLock
+        result = CType(Convert.ChangeType(stored, GetType(T)), T)
         Return 1
     End Function
 
@@ -288,8 +296,6 @@ Public Module StTrg
         Dim clock As Diagnostics.Stopwatch = Diagnostics.Stopwatch.StartNew()
         Dim nextFrame As Double = 0
         While cam.Running
-            Dim fps As Single = 0
-            GetOutputFPS(hCamera, fps)
             If IsTriggered(cam) Then
                 If 0 < cam.Pending Then
                     Interlocked.Decrement(cam.Pending)
@@ -297,6 +303,8 @@ Public Module StTrg
                 End If
                 nextFrame = clock.Elapsed.TotalMilliseconds
             ElseIf clock.Elapsed.TotalMilliseconds >= nextFrame Then
+                Dim fps As Single = 0
+                GetOutputFPS(hCamera, fps)
                 nextFrame = Math.Max(nextFrame + 1000.0 / Math.Max(fps, 1.0F), clock.Elapsed.TotalMilliseconds - 100)
                 Deliver(hCamera, cam)
             End If
@@ -486,7 +494,6 @@ Public Module StTrg
     End Function
 
     Public Function GetROI(ByVal hCamera As IntPtr, ByVal nRegion As Integer, ByRef pnRegionMode As Integer, ByRef pdwOffsetX As UInteger, ByRef pdwOffsetY As UInteger, ByRef pdwWidth As UInteger, ByRef pdwHeight As UInteger) As Integer
-        If nRegion < 0 OrElse nRegion > 1 Then Return 0
         Dim key As String = RegionKey(nRegion)
         Return Read(hCamera, "RegionMode" & key, pnRegionMode) And Read(hCamera, "OffsetX" & key, pdwOffsetX) And Read(hCamera, "OffsetY" & key, pdwOffsetY) And _
             Read(hCamera, "Width" & key, pdwWidth) And Read(hCamera, "Height" & key, pdwHeight)
@@ -494,7 +501,6 @@ Public Module StTrg
 
     ' The window is kept on the sensor: size first (even, at least 4), then the offset.
     Public Function SetROI(ByVal hCamera As IntPtr, ByVal nRegion As Integer, ByVal nRegionMode As Integer, ByVal dwOffsetX As UInteger, ByVal dwOffsetY As UInteger, ByVal dwWidth As UInteger, ByVal dwHeight As UInteger) As Integer
-        If nRegion < 0 OrElse nRegion > 1 Then Return 0
         Dim key As String = RegionKey(nRegion)
         Dim width As Long = Math.Min(SENSOR_WIDTH, Math.Max(4, dwWidth And Not 1UI))
         Dim height As Long = Math.Min(SENSOR_HEIGHT, Math.Max(4, dwHeight And Not 1UI))
@@ -738,7 +744,6 @@ Public Module StTrg
         Return Write(hCamera, "TriggerMode", dwTriggerMode)
     End Function
     Public Function GetTriggerMode2(ByVal hCamera As IntPtr, ByVal dwTriggerSelector As UInteger, ByRef pdwTriggerMode As UInteger) As Integer
-        If dwTriggerSelector > 4UI Then Return 0
         Return Read(hCamera, "TriggerMode2_" & dwTriggerSelector, pdwTriggerMode)
     End Function
     Public Function SetTriggerMode2(ByVal hCamera As IntPtr, ByVal dwTriggerSelector As UInteger, ByVal dwTriggerMode As UInteger) As Integer
@@ -747,35 +752,30 @@ Public Module StTrg
         Return Write(hCamera, "TriggerMode2_" & dwTriggerSelector, dwTriggerMode, 1)
     End Function
     Public Function GetTriggerSource(ByVal hCamera As IntPtr, ByVal dwTriggerSelector As UInteger, ByRef pdwTriggerSource As UInteger) As Integer
-        If dwTriggerSelector > 4UI Then Return 0
         Return Read(hCamera, "TriggerSource_" & dwTriggerSelector, pdwTriggerSource)
     End Function
     Public Function SetTriggerSource(ByVal hCamera As IntPtr, ByVal dwTriggerSelector As UInteger, ByVal dwTriggerSource As UInteger) As Integer
         Return Write(hCamera, "TriggerSource_" & dwTriggerSelector, dwTriggerSource, 5)
     End Function
     Public Function GetTriggerDelay(ByVal hCamera As IntPtr, ByVal dwTriggerSelector As UInteger, ByRef pdwDelay As UInteger) As Integer
-        If dwTriggerSelector > 4UI Then Return 0
         Return Read(hCamera, "TriggerDelay_" & dwTriggerSelector, pdwDelay)
     End Function
     Public Function SetTriggerDelay(ByVal hCamera As IntPtr, ByVal dwTriggerSelector As UInteger, ByVal dwDelay As UInteger) As Integer
         Return Write(hCamera, "TriggerDelay_" & dwTriggerSelector, dwDelay)
     End Function
     Public Function GetTriggerOverlap(ByVal hCamera As IntPtr, ByVal dwTriggerSelector As UInteger, ByRef pdwOverlap As UInteger) As Integer
-        If dwTriggerSelector > 4UI Then Return 0
         Return Read(hCamera, "TriggerOverlap_" & dwTriggerSelector, pdwOverlap)
     End Function
     Public Function SetTriggerOverlap(ByVal hCamera As IntPtr, ByVal dwTriggerSelector As UInteger, ByVal dwOverlap As UInteger) As Integer
         Return Write(hCamera, "TriggerOverlap_" & dwTriggerSelector, dwOverlap, 2)
     End Function
     Public Function GetTriggerTiming(ByVal hCamera As IntPtr, ByVal dwType As UInteger, ByRef pdwValue As UInteger) As Integer
-        If dwType > 6UI Then Return 0
         Return Read(hCamera, "TriggerTiming_" & dwType, pdwValue)
     End Function
     Public Function SetTriggerTiming(ByVal hCamera As IntPtr, ByVal dwType As UInteger, ByVal dwValue As UInteger) As Integer
         Return Write(hCamera, "TriggerTiming_" & dwType, dwValue)
     End Function
     Public Function GetTimeOut(ByVal hCamera As IntPtr, ByVal dwType As UInteger, ByRef pdwTimeOut As UInteger) As Integer
-        If dwType > 6UI Then Return 0
         Return Read(hCamera, "TimeOut_" & dwType, pdwTimeOut)
     End Function
     Public Function SetTimeOut(ByVal hCamera As IntPtr, ByVal dwType As UInteger, ByVal dwTimeOut As UInteger) As Integer
@@ -816,11 +816,9 @@ Public Module StTrg
         Return Write(hCamera, "IODirection", dwDirection, &HF)
     End Function
     Public Function GetIOPinMode(ByVal hCamera As IntPtr, ByVal bytePinNo As Byte, ByRef pdwMode As UInteger) As Integer
-        If bytePinNo > 3 Then Return 0
         Return Read(hCamera, "IOPinMode_" & bytePinNo, pdwMode)
     End Function
     Public Function SetIOPinMode(ByVal hCamera As IntPtr, ByVal bytePinNo As Byte, ByVal dwMode As UInteger) As Integer
-        If bytePinNo > 3 Then Return 0
         Return Write(hCamera, "IOPinMode_" & bytePinNo, dwMode)
     End Function
     Public Function GetIOPinPolarity(ByVal hCamera As IntPtr, ByRef pdwPolarity As UInteger) As Integer
@@ -939,13 +937,11 @@ Public Module StTrg
     End Function
     ' Gamma targets: 0 Y, 1 R, 2 Gr, 3 Gb, 4 B. Mode 0 off, 1 on (value / 100), 2 reverse.
     Public Function GetGammaModeEx(ByVal hCamera As IntPtr, ByVal byteTarget As Byte, ByRef pbyteMode As Byte, ByRef pwGamma As UShort, ByRef pnBlackClip As Short, ByRef pbyteWhiteClip As Byte, ByVal pvReserved As IntPtr) As Integer
-        If byteTarget > 4 Then Return 0
         pnBlackClip = 0
         pbyteWhiteClip = 255
         Return Read(hCamera, "GammaMode_" & byteTarget, pbyteMode) And Read(hCamera, "GammaValue_" & byteTarget, pwGamma)
     End Function
     Public Function SetGammaModeEx(ByVal hCamera As IntPtr, ByVal byteTarget As Byte, ByVal byteMode As Byte, ByVal wGamma As UShort, ByVal nBlackClip As Short, ByVal byteWhiteClip As Byte, ByVal pvReserved As IntPtr) As Integer
-        If byteTarget > 4 Then Return 0
         Return Write(hCamera, "GammaMode_" & byteTarget, byteMode, 2) And Write(hCamera, "GammaValue_" & byteTarget, wGamma, 500, 1)
     End Function
     Public Function GetCameraGammaValue(ByVal hCamera As IntPtr, ByRef pwValue As UShort) As Integer
