@@ -19,6 +19,11 @@ Public Module StTrg
     Private Const PIXEL_CLOCK As UInteger = 12000000UI
     Private Const PRODUCT_ID As UShort = &H112
     Private Const MAX_VBLANK As UInteger = 10000UI
+    Private Const MAX_GAIN As UShort = 240
+    Private Const MAX_DIGITAL_GAIN As UShort = 255
+    Private Const MAX_LONG_EXPOSURE As UInteger = 65534UI
+    Private Const MAX_DIGITAL_CLAMP As UShort = 64
+    Private Const MAX_BLACK_LEVEL As UShort = 255
 
     Private Class StubCamera
         Public Index As Integer
@@ -130,6 +135,13 @@ Public Module StTrg
         SyncLock cam
             cam.Values(key) = newValue
         End SyncLock
+        Return 1
+    End Function
+
+    ' Hands a fixed answer of the camera to the caller; 0 when the camera is not open.
+    Private Function Answer(Of T)(ByVal hCamera As IntPtr, ByRef result As T, ByVal value As T) As Integer
+        If IsNothing(GetCamera(hCamera)) Then Return 0
+        result = value
         Return 1
     End Function
 
@@ -451,9 +463,7 @@ Public Module StTrg
 
 #Region "Settings"
     Public Function GetEnableScanMode(ByVal hCamera As IntPtr, ByRef pwEnableScanMode As UShort) As Integer
-        If IsNothing(GetCamera(hCamera)) Then Return 0
-        pwEnableScanMode = &H8013US
-        Return 1
+        Return Answer(hCamera, pwEnableScanMode, &H8013US)
     End Function
 
     Public Function GetMaximumImageSize(ByVal hCamera As IntPtr, ByRef pdwWidth As UInteger, ByRef pdwHeight As UInteger) As Integer
@@ -464,9 +474,7 @@ Public Module StTrg
     End Function
 
     Public Function GetMaxROICount(ByVal hCamera As IntPtr, ByRef pdwMaxROICount As UInteger) As Integer
-        If IsNothing(GetCamera(hCamera)) Then Return 0
-        pdwMaxROICount = 2
-        Return 1
+        Return Answer(hCamera, pdwMaxROICount, 2UI)
     End Function
 
     Public Function GetScanMode(ByVal hCamera As IntPtr, ByRef pwScanMode As UShort, ByRef pdwOffsetX As UInteger, ByRef pdwOffsetY As UInteger, ByRef pdwWidth As UInteger, ByRef pdwHeight As UInteger) As Integer
@@ -551,9 +559,7 @@ Public Module StTrg
     End Function
 
     Public Function GetEnableClockMode(ByVal hCamera As IntPtr, ByRef pdwEnableClockMode As UInteger) As Integer
-        If IsNothing(GetCamera(hCamera)) Then Return 0
-        pdwEnableClockMode = &H3UI
-        Return 1
+        Return Answer(hCamera, pdwEnableClockMode, &H3UI)
     End Function
     ' Normal, 1/2 (mode 1) and 1/4 (mode 2) of the pixel clock.
     Public Function GetClock(ByVal hCamera As IntPtr, ByRef pdwClockMode As UInteger, ByRef pdwClock As UInteger) As Integer
@@ -588,9 +594,7 @@ Public Module StTrg
         Return Write(hCamera, "VBlank", dwVLines, MAX_VBLANK)
     End Function
     Public Function GetMaxVBlankForFPS(ByVal hCamera As IntPtr, ByRef pdwMaxVLines As UInteger) As Integer
-        If IsNothing(GetCamera(hCamera)) Then Return 0
-        pdwMaxVLines = MAX_VBLANK
-        Return 1
+        Return Answer(hCamera, pdwMaxVLines, MAX_VBLANK)
     End Function
 
     ' Exposure is counted in lines.
@@ -609,9 +613,7 @@ Public Module StTrg
         Return 1
     End Function
     Public Function GetMaxLongExposureClock(ByVal hCamera As IntPtr, ByRef pdwMaxExposureClock As UInteger) As Integer
-        If IsNothing(GetCamera(hCamera)) Then Return 0
-        pdwMaxExposureClock = 65534
-        Return 1
+        Return Answer(hCamera, pdwMaxExposureClock, MAX_LONG_EXPOSURE)
     End Function
     Public Function GetExposureTimeFromClock(ByVal hCamera As IntPtr, ByVal dwExposureClock As UInteger, ByRef pfExposureTime As Single) As Integer
         Dim clocksPerLine, lines As UShort
@@ -626,12 +628,10 @@ Public Module StTrg
         Return Read(hCamera, "Gain", pwGain)
     End Function
     Public Function SetGain(ByVal hCamera As IntPtr, ByVal wGain As UShort) As Integer
-        Return Write(hCamera, "Gain", wGain, 240)
+        Return Write(hCamera, "Gain", wGain, MAX_GAIN)
     End Function
     Public Function GetMaxGain(ByVal hCamera As IntPtr, ByRef pwMaxGain As UShort) As Integer
-        If IsNothing(GetCamera(hCamera)) Then Return 0
-        pwMaxGain = 240
-        Return 1
+        Return Answer(hCamera, pwMaxGain, MAX_GAIN)
     End Function
     Public Function GetGainDBFromSettingValue(ByVal hCamera As IntPtr, ByVal wGain As UShort, ByRef pfGainDB As Single) As Integer
         If IsNothing(GetCamera(hCamera)) Then Return 0
@@ -644,12 +644,10 @@ Public Module StTrg
         Return Read(hCamera, "DigitalGain", pwDigitalGain)
     End Function
     Public Function SetDigitalGain(ByVal hCamera As IntPtr, ByVal wDigitalGain As UShort) As Integer
-        Return Write(hCamera, "DigitalGain", wDigitalGain, 255)
+        Return Write(hCamera, "DigitalGain", wDigitalGain, MAX_DIGITAL_GAIN)
     End Function
     Public Function GetMaxDigitalGain(ByVal hCamera As IntPtr, ByRef pwMaxDigitalGain As UShort) As Integer
-        If IsNothing(GetCamera(hCamera)) Then Return 0
-        pwMaxDigitalGain = 255
-        Return 1
+        Return Answer(hCamera, pwMaxDigitalGain, MAX_DIGITAL_GAIN)
     End Function
     Public Function GetDigitalGainTimesFromSettingValue(ByVal hCamera As IntPtr, ByVal wDigitalGain As UShort, ByRef pfTimes As Single) As Integer
         If IsNothing(GetCamera(hCamera)) Then Return 0
@@ -658,7 +656,7 @@ Public Module StTrg
     End Function
     Public Function GetDigitalGainSettingValueFromGainTimes(ByVal hCamera As IntPtr, ByVal fTimes As Single, ByRef pwDigitalGain As UShort) As Integer
         If IsNothing(GetCamera(hCamera)) Then Return 0
-        pwDigitalGain = CUShort(Math.Min(255, fTimes * 64))
+        pwDigitalGain = CUShort(Math.Min(MAX_DIGITAL_GAIN, fTimes * 64))
         Return 1
     End Function
 
@@ -678,25 +676,25 @@ Public Module StTrg
         Return Read(hCamera, "AGCMaxGain", pwGain)
     End Function
     Public Function SetAGCMaxGain(ByVal hCamera As IntPtr, ByVal wGain As UShort) As Integer
-        Return Write(hCamera, "AGCMaxGain", wGain, 240)
+        Return Write(hCamera, "AGCMaxGain", wGain, MAX_GAIN)
     End Function
     Public Function GetAGCMinGain(ByVal hCamera As IntPtr, ByRef pwGain As UShort) As Integer
         Return Read(hCamera, "AGCMinGain", pwGain)
     End Function
     Public Function SetAGCMinGain(ByVal hCamera As IntPtr, ByVal wGain As UShort) As Integer
-        Return Write(hCamera, "AGCMinGain", wGain, 240)
+        Return Write(hCamera, "AGCMinGain", wGain, MAX_GAIN)
     End Function
     Public Function GetAEMaxExposureClock(ByVal hCamera As IntPtr, ByRef pdwClock As UInteger) As Integer
         Return Read(hCamera, "AEMaxExposure", pdwClock)
     End Function
     Public Function SetAEMaxExposureClock(ByVal hCamera As IntPtr, ByVal dwClock As UInteger) As Integer
-        Return Write(hCamera, "AEMaxExposure", dwClock, 65534)
+        Return Write(hCamera, "AEMaxExposure", dwClock, MAX_LONG_EXPOSURE)
     End Function
     Public Function GetAEMinExposureClock(ByVal hCamera As IntPtr, ByRef pdwClock As UInteger) As Integer
         Return Read(hCamera, "AEMinExposure", pdwClock)
     End Function
     Public Function SetAEMinExposureClock(ByVal hCamera As IntPtr, ByVal dwClock As UInteger) As Integer
-        Return Write(hCamera, "AEMinExposure", dwClock, 65534)
+        Return Write(hCamera, "AEMinExposure", dwClock, MAX_LONG_EXPOSURE)
     End Function
     Public Function GetAdjustmentMode(ByVal hCamera As IntPtr, ByRef pdwMode As UInteger) As Integer
         Return Read(hCamera, "AdjustmentMode", pdwMode)
@@ -805,9 +803,7 @@ Public Module StTrg
     End Function
 
     Public Function GetIOExistence(ByVal hCamera As IntPtr, ByRef pdwExistence As UInteger) As Integer
-        If IsNothing(GetCamera(hCamera)) Then Return 0
-        pdwExistence = &HFUI
-        Return 1
+        Return Answer(hCamera, pdwExistence, &HFUI)
     End Function
     Public Function GetIOPinDirection(ByVal hCamera As IntPtr, ByRef pdwDirection As UInteger) As Integer
         Return Read(hCamera, "IODirection", pdwDirection)
@@ -841,9 +837,7 @@ Public Module StTrg
         Return 1
     End Function
     Public Function GetLEDExistence(ByVal hCamera As IntPtr, ByRef pdwExistence As UInteger) As Integer
-        If IsNothing(GetCamera(hCamera)) Then Return 0
-        pdwExistence = &H3UI
-        Return 1
+        Return Answer(hCamera, pdwExistence, &H3UI)
     End Function
     Public Function GetLEDStatus(ByVal hCamera As IntPtr, ByRef pdwStatus As UInteger) As Integer
         Return Read(hCamera, "LEDStatus", pdwStatus)
@@ -895,9 +889,7 @@ Public Module StTrg
     End Function
 
     Public Function GetHDRType(ByVal hCamera As IntPtr, ByRef pdwType As UInteger) As Integer
-        If IsNothing(GetCamera(hCamera)) Then Return 0
-        pdwType = 1
-        Return 1
+        Return Answer(hCamera, pdwType, 1UI)
     End Function
     ' The HDR parameter block is two 32-bit words; without a buffer only its size is given.
     Public Function GetHDRParameter(ByVal hCamera As IntPtr, ByVal pvBuffer As IntPtr, ByRef pdwSize As UInteger) As Integer
@@ -954,23 +946,19 @@ Public Module StTrg
         Return Read(hCamera, "DigitalClamp", pwValue)
     End Function
     Public Function SetDigitalClamp(ByVal hCamera As IntPtr, ByVal wValue As UShort) As Integer
-        Return Write(hCamera, "DigitalClamp", wValue, 64)
+        Return Write(hCamera, "DigitalClamp", wValue, MAX_DIGITAL_CLAMP)
     End Function
     Public Function GetMaxDigitalClamp(ByVal hCamera As IntPtr, ByRef pwValue As UShort) As Integer
-        If IsNothing(GetCamera(hCamera)) Then Return 0
-        pwValue = 64
-        Return 1
+        Return Answer(hCamera, pwValue, MAX_DIGITAL_CLAMP)
     End Function
     Public Function GetAnalogBlackLevel(ByVal hCamera As IntPtr, ByRef pwValue As UShort) As Integer
         Return Read(hCamera, "AnalogBlackLevel", pwValue)
     End Function
     Public Function SetAnalogBlackLevel(ByVal hCamera As IntPtr, ByVal wValue As UShort) As Integer
-        Return Write(hCamera, "AnalogBlackLevel", wValue, 255)
+        Return Write(hCamera, "AnalogBlackLevel", wValue, MAX_BLACK_LEVEL)
     End Function
     Public Function GetMaxAnalogBlackLevel(ByVal hCamera As IntPtr, ByRef pwValue As UShort) As Integer
-        If IsNothing(GetCamera(hCamera)) Then Return 0
-        pwValue = 255
-        Return 1
+        Return Answer(hCamera, pwValue, MAX_BLACK_LEVEL)
     End Function
 
     ' The camera's settings store: &H2000 writes, &H1000 reads, &H8000 restores the defaults;
