@@ -196,7 +196,7 @@ Partial Public Class FormSetting
 
             Case Fields.SharpnessCoring
                 ev = (m_StCamera.SharpnessMode.Equals(CByte(1)))
-                rangeCtrl.SetRange(0, 500, m_StCamera.SharpnessCoring)
+                rangeCtrl.SetRange(0, 255, m_StCamera.SharpnessCoring)
 
             Case Fields.YGamma
                 ev = (m_StCamera.GammaMode(0).Equals(CByte(1)))

@@ -97,7 +97,7 @@ Public Class SettingTests
     End Sub
 
     <Fact>
-    Public Sub YTab_GammaValueFollowsItsMode()
+    Public Sub YTab_GammaValueFollowsItsModeAndCoringReachesItsTop()
         Ui.Run(Sub()
                    Dim form As FormDisplay = Ui.OpenDisplay()
                    Dim camera As StCamera = Ui.CameraOf(form)
@@ -110,6 +110,15 @@ Public Class SettingTests
                    Assert.Equal(200US, camera.GammaValue(0))
                    Assert.Equal(200D, Ui.FieldControl(Of StNumericUpDown)(setting.TabPageY, Fields.YGamma).Value)
                    camera.GammaMode(0) = 0
+
+                   Ui.UserSets(Ui.FieldControl(Of StComboBox)(setting.TabPageY, Fields.SharpnessMode), CByte(1))
+                   Dim coring As StTrackBar = Ui.FieldControl(Of StTrackBar)(setting.TabPageY, Fields.SharpnessCoring)
+                   Ui.UserSets(coring, coring.Maximum)
+                   Assert.Equal(CByte(255), camera.SharpnessCoring)
+                   setting.ButtonRefresh.PerformClick()
+                   Assert.Equal(255D, Ui.FieldControl(Of StNumericUpDown)(setting.TabPageY, Fields.SharpnessCoring).Value)
+                   camera.SharpnessMode = 0
+                   camera.SharpnessCoring = 0
                End Sub)
     End Sub
 
