@@ -16,6 +16,11 @@ Public Class FramePerSec
         ' Requests 1 ms timer resolution so timeGetTime stamps are accurate to the millisecond.
         Native.timeBeginPeriod(1)
     End Sub
+    Protected Overrides Sub Finalize()
+        ' Ends the timer resolution request made in New.
+        Native.timeEndPeriod(1)
+        MyBase.Finalize()
+    End Sub
     Private Function GetTime() As Integer
         Return Native.timeGetTime()
     End Function
@@ -97,7 +102,7 @@ Public Class FramePerSec
             Else
                 ' Overflow
                 checkTime = Integer.MaxValue - firstTime
-                checkTime = checkTime + latestTime + 1 ' MAXより+1でオーバーフローする
+                checkTime = checkTime + (latestTime - Integer.MinValue) + 1 ' MAXより+1でオーバーフローする
             End If
 
             If 0 <> checkTime Then
