@@ -643,14 +643,14 @@ Public Class StCamera
         Return (0 <> has90FPS)
     End Function
     Public Function HasMirrorHorizontal() As Boolean
-        Dim has90FPS As Integer = 0
-        Call StTrg.HasFunction(m_hCamera, 22, has90FPS)
-        Return (0 <> has90FPS)
+        Dim supported As Integer = 0
+        Call StTrg.HasFunction(m_hCamera, 22, supported)
+        Return (0 <> supported)
     End Function
     Public Function HasMirrorVertical() As Boolean
-        Dim has90FPS As Integer = 0
-        Call StTrg.HasFunction(m_hCamera, 23, has90FPS)
-        Return (0 <> has90FPS)
+        Dim supported As Integer = 0
+        Call StTrg.HasFunction(m_hCamera, 23, supported)
+        Return (0 <> supported)
     End Function
     Public Function HasVBlankForFPS() As Boolean
         Dim supported As Integer = 0
