@@ -118,10 +118,10 @@ Public Class FormDisplay
 
     ' Receive ErrorRcved Event from Camera
     Public Sub OnErrorRcved(ByVal dwErrorCode As UInteger)
-        ' Only error code 5 starts a reopen; all other codes are ignored. The call goes through
-        ' Invoke so the timer is enabled on the UI thread, and the caller waits until that is
-        ' done.
-        If dwErrorCode = 5UL Then
+        ' Only ERROR_ACCESS_DENIED starts a reopen; all other codes are ignored. The call goes
+        ' through Invoke so the timer is enabled on the UI thread, and the caller waits until
+        ' that is done.
+        If dwErrorCode = Native.ERROR_ACCESS_DENIED Then
             Dim dlgt As MethodInvoker = AddressOf EnabledReOpenTimer
             Me.Invoke(dlgt)
         End If
