@@ -402,9 +402,9 @@ Partial Public Class FormSetting
                                 objComboBoxItemArray(intIndex) = New CStComboBoxItem(Of UInt16)("Binning Partial_2", uintTest)
                             Case &H80
                                 objComboBoxItemArray(intIndex) = New CStComboBoxItem(Of UInt16)("Binning Partial_4", uintTest)
-                            ' 32768 is &H8000, the ROI bit. The binning-skipping, binning-sum and
+                            ' &H8000 is the ROI bit. The binning-skipping, binning-sum and
                             ' region lists below unlock only while ScanMode equals it.
-                            Case 32768
+                            Case &H8000
                                 objComboBoxItemArray(intIndex) = New CStComboBoxItem(Of UInt16)("ROI", uintTest)
                             Case &H8
                                 objComboBoxItemArray(intIndex) = New CStComboBoxItem(Of UInt16)("Variable Partial", uintTest)
@@ -1223,8 +1223,8 @@ Partial Public Class FormSetting
 
             Case Fields.HBinningSkipping
 
-                ' The list is locked unless ScanMode is ROI (32768).
-                bolEnabled = Not (m_StCamera.ScanMode = 32768)
+                ' The list is locked unless ScanMode is ROI (&H8000).
+                bolEnabled = Not (m_StCamera.ScanMode = &H8000)
 
                 Dim uintHBinningSkipping As UInt16 = m_StCamera.HBinningSkipping
 
@@ -1318,7 +1318,7 @@ Partial Public Class FormSetting
 
             Case Fields.VBinningSkipping
 
-                bolEnabled = Not (m_StCamera.ScanMode = 32768)
+                bolEnabled = Not (m_StCamera.ScanMode = &H8000)
 
                 'Binning Skipping
                 Dim uintVBinningSkipping As UInt16 = m_StCamera.VBinningSkipping
@@ -1411,7 +1411,7 @@ Partial Public Class FormSetting
             Case Fields.HBinningSumMode
 
                 ' The list is locked unless the camera has horizontal summing and ScanMode is ROI.
-                bolEnabled = (Not m_StCamera.HasHBinningSum()) Or Not (m_StCamera.ScanMode = 32768)
+                bolEnabled = (Not m_StCamera.HasHBinningSum()) Or Not (m_StCamera.ScanMode = &H8000)
 
                 ' The horizontal sum flag is the low byte of BinningSumMode.
                 Dim uintBinningSumMode As UInt16 = CUShort(m_StCamera.BinningSumMode And &HFF)
@@ -1426,7 +1426,7 @@ Partial Public Class FormSetting
 
             Case Fields.VBinningSumMode
 
-                bolEnabled = (Not m_StCamera.HasVBinningSum()) Or Not (m_StCamera.ScanMode = 32768)
+                bolEnabled = (Not m_StCamera.HasVBinningSum()) Or Not (m_StCamera.ScanMode = &H8000)
 
                 ' The vertical flag is the high byte, masked in place rather than shifted, so ON
                 ' compares as &H100, not 1.
@@ -1444,7 +1444,7 @@ Partial Public Class FormSetting
             Case Fields.CurrentRegion
 
                 ' The list unlocks only in ROI scan mode with at least two regions.
-                bolEnabled = Not (m_StCamera.ScanMode = 32768) Or (m_StCamera.MaxRegionCount < CONST_INTEGER_TWO)
+                bolEnabled = Not (m_StCamera.ScanMode = &H8000) Or (m_StCamera.MaxRegionCount < CONST_INTEGER_TWO)
 
                 'Current Region
                 Dim intCurrentRegion As Integer = m_StCamera.CurrentRegion
