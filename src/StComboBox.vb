@@ -49,7 +49,7 @@ Public Class StComboBox
         Me.Items.AddRange(aStItem)
 
         SetValue(Of t)(value)
-        Me.Enabled = If(forceDisabled, False, True)
+        Me.Enabled = Not forceDisabled
         Return
     End Sub
 
